@@ -612,6 +612,7 @@ Partial Class MainWin
         Me.adPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.adPictureBox.TabIndex = 5
         Me.adPictureBox.TabStop = False
+        Me.adPictureBox.WaitOnLoad = True
         '
         'BackupSaveDialog
         '

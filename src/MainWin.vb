@@ -58,7 +58,7 @@ Private Sub backupButton_Click(ByVal sender As System.Object, ByVal e As System.
         BackupSaveDialog.Filter = "Wii Savegame File (*.bin)|*.bin"
         ' Month and Day are not zero-padded, so single-digit values give a single digit in the
         ' file name.
-        BackupSaveDialog.FileName = gamesBank(bank).gameKey & " - " & Year(Now) & "-" & Month(Now) & "-" & Day(Now)
+        BackupSaveDialog.FileName = gamesBank(bank).gameKey & " - " & Year(Now) & "-" & Month(Now) & "-" & Now.Day
         If BackupSaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             System.IO.File.Copy(cursavegame, BackupSaveDialog.FileName)
             MessageBox.Show("The savegame was backup successfully!", "Backup Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -46,6 +46,7 @@ Partial Class UploadSave
         Me.boxartPictureBox.Size = New System.Drawing.Size(118, 166)
         Me.boxartPictureBox.TabIndex = 3
         Me.boxartPictureBox.TabStop = False
+        Me.boxartPictureBox.WaitOnLoad = True
         '
         'loginasLabel
         '
