@@ -2,12 +2,12 @@ Imports System.IO
 Public Class SDDriveSelect
 
     ''' <summary>
-    ''' The first three characters are taken as the drive root, so "E:\ SDCARD" gives "E:\"; a
-    ''' selected entry is required.
+    ''' The entry's drive name is taken as the root, ending with a directory separator, so
+    ''' "E:\ SDCARD" gives "E:\" and "/media/sd /media/sd" gives "/media/sd/"; a selected entry is required.
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         'Return the selected drive
-        configs.selectedDrive = driveselectComboBox.Text.Substring(0, 3)
+        configs.selectedDrive = driveselectComboBox.Text.Split(" "c)(0).TrimEnd("\"c, "/"c) & IO.Path.DirectorySeparatorChar
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

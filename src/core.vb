@@ -10,9 +10,8 @@ Module core
     'Does stuff
     Public Sub WiiGameRefresh()
         If SDDriveSelect.ShowDialog() = DialogResult.OK Then
-            ' Only a drive root such as "E:\" passes, and the split below relies on the folder
-            ' name being the fifth path part.
-            If selectedDrive.Length = 3 Then
+            ' The drive root, such as "E:\", must exist; the folder name is the last path part.
+            If IO.Directory.Exists(selectedDrive) Then
                 If WiiFolderExists() = True Then
                     Dim savedirs() As String = System.IO.Directory.GetDirectories(selectedDrive & "private\wii\title")
                     Dim id() As String
@@ -28,13 +27,12 @@ Module core
                     If savedirs.Length > 0 Then
                         If gamesBank.Length > 0 Then
                             For Each folder In savedirs
-                                ' For "E:\private\wii\title\ABCE" the parts are E:, private, wii,
-                                ' title and ABCE.
-                                id = folder.Split("\")
+                                ' For "E:\private\wii\title\ABCE" the last part is ABCE.
+                                id = folder.Split("\"c, "/"c)
                                 ' Assigning a string to a Char keeps its first character, so
                                 ' "ABCE" gives region 'E' and code "ABC".
-                                reg = id(4).Substring(3)
-                                cod = id(4).Remove(3, 1)
+                                reg = id(id.Length - 1).Substring(3)
+                                cod = id(id.Length - 1).Remove(3, 1)
                                 validchk = 0
                                 validrec = False
                                 ' gm is a copy of the structure, so the region is written through
