@@ -37,7 +37,7 @@ fi
 export BROWSER=echo MONO_IOMAP=all
 if [ "$1" = test ]; then
   cd "$root/tests/bin/Debug/net48"
-  exec mono "$(ls ~/.nuget/packages/xunit.runner.console/*/tools/net48/xunit.console.exe | tail -n 1)" \
+  exec mono "$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/*/tools/net48/xunit.console.exe | tail -n 1)" \
     WSMA.Tests.dll -noappdomain -parallel none
 fi
 cd "$(dirname "$exe")"

@@ -37,7 +37,8 @@ Module Server
     End Sub
 
     Sub Answer(context As HttpListenerContext)
-        Dim query = context.Request.QueryString
+        Dim rawUrl = context.Request.RawUrl
+        Dim query = Web.HttpUtility.ParseQueryString(rawUrl.Substring(rawUrl.IndexOf("?"c) + 1))
         Dim urlPath = context.Request.Url.AbsolutePath
         Console.WriteLine(context.Request.HttpMethod & " " & context.Request.Url.ToString())
         Select Case urlPath
@@ -46,7 +47,7 @@ Module Server
             Case "/remote/sys_wsm.php"
                 Send(context, latin1.GetBytes(Login(query("user"), query("pass"))))
             Case "/wsm/upload_savegame.php"
-                Send(context, latin1.GetBytes(Upload(context.Request)))
+                Send(context, latin1.GetBytes(Upload(context.Request, query)))
             Case "/wsm/get_savegames.php"
                 Dim list = <saves><%= From s In saves Where s.GameID = query("gid") Select
                                       <save><id><%= s.ID %></id><name><%= s.Title %></name><author><%= s.Author %></author>
@@ -86,8 +87,7 @@ Module Server
     End Function
 
     'Stores the file posted as multipart/form-data under the session key's user.
-    Function Upload(request As HttpListenerRequest) As String
-        Dim query = request.QueryString
+    Function Upload(request As HttpListenerRequest, query As Specialized.NameValueCollection) As String
         Dim author As String = Nothing
         If Not sessions.TryGetValue(query("uid"), author) Then Return "0You are not logged in or your session has expired."
         Dim body As String

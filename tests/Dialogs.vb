@@ -1,0 +1,82 @@
+Imports System.Reflection
+
+' Test helper: answers the program's modal dialogs from a WinForms timer, as a user would, while a
+' job runs on the UI thread.
+Module Dialogs
+
+    Structure Answer
+        Public FormType As String
+        Public Act As Action(Of Form)
+    End Structure
+
+    Function Reply(Of T As Form)(act As Action(Of T)) As Answer
+        Return New Answer With {.FormType = GetType(T).Name, .Act = Sub(f) act(DirectCast(f, T))}
+    End Function
+
+    'Clicks a message box's button.
+    Function Press(button As String) As Answer
+        Return New Answer With {.FormType = "MessageBoxForm", .Act = Sub(f) Click(f, button)}
+    End Function
+
+    'Types a full path into a file dialog and confirms it, or cancels the dialog for Nothing.
+    Function PickFile(path As String) As Answer
+        Return New Answer With {.FormType = "DialogForm", .Act =
+            Sub(f)
+                If path Is Nothing Then Click(f, "Cancel") : Return
+                f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+            End Sub}
+    End Function
+
+    'Picks the stand-in SD card in the drive dialog.
+    Function PickCard() As Answer
+        Return Reply(Of SDDriveSelect)(
+            Sub(f)
+                f.driveselectComboBox.SelectedIndex = f.driveselectComboBox.FindString("/media/wiisd")
+                f.OK_Button.PerformClick()
+            End Sub)
+    End Function
+
+    Sub Click(f As Form, button As String)
+        f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+    End Sub
+
+    'Runs the job while each modal dialog that it opens gets the next answer; returns what the
+    'dialogs showed (a message box's text, else the caption). An unexpected dialog is noted and hidden.
+    Function Answering(job As Action, ParamArray answers() As Answer) As List(Of String)
+        Static closing As Boolean
+        If Not closing Then
+            closing = True
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Dispose())
+        End If
+        Dim said As New List(Of String)
+        Dim pending As New Queue(Of Answer)(answers)
+        Dim answered As New List(Of Form)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                answered.RemoveAll(Function(f) Not f.Visible)
+                For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                    If Not f.Modal OrElse Not f.Visible OrElse answered.Contains(f) OrElse TypeOf f Is downloadDef OrElse TypeOf f Is readDef Then Continue For
+                    answered.Add(f)
+                    Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    said.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
+                    If pending.Count > 0 AndAlso pending.Peek().FormType = f.GetType().Name Then
+                        Dim act = pending.Dequeue().Act
+                        f.BeginInvoke(Sub() act(f))
+                    Else
+                        said.Add("unexpected")
+                        f.BeginInvoke(Sub() f.Hide())
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            job()
+        Finally
+            timer.Dispose()
+        End Try
+        Return said
+    End Function
+
+End Module
