@@ -54,10 +54,10 @@ Public Class LoginScreen
     End Sub
 
     Private Sub registerButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles registerButton.Click
-        System.Diagnostics.Process.Start("http://www.idportal.example/auth/register/")
+        openBrowser("http://www.idportal.example/auth/register/")
     End Sub
 
     Private Sub forgotPassButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles forgotPassButton.Click
-        System.Diagnostics.Process.Start("http://www.idportal.example/auth/recover/")
+        openBrowser("http://www.idportal.example/auth/recover/")
     End Sub
 End Class

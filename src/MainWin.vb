@@ -101,7 +101,7 @@ Handles SaveDataGridView.CellContentClick
 End Sub
 
 Private Sub GarleNorWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GarleNorWebsiteToolStripMenuItem.Click
-    Process.Start("www.garlenor.com")
+    openBrowser("http://www.garlenor.com")
 End Sub
 
 Private Sub restoreButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles restoreButton.Click
@@ -179,7 +179,7 @@ Private Sub helpButton_Click(ByVal sender As System.Object, ByVal e As System.Ev
     ' Process.Start throws when no program is registered for the address. That is reported here
     ' instead of leaving the handler with an exception.
     Try
-        Process.Start("http://www.support-forum.example/forums/index.php?showtopic=4859")
+        openBrowser("http://www.support-forum.example/forums/index.php?showtopic=4859")
     Catch ex As Exception
         MessageBox.Show("An error occured while trying to open the default web browser.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Try
@@ -390,7 +390,7 @@ End Sub
     ByVal e As System.EventArgs) _
     Handles OnlineHelpToolStripMenuItem.Click
         Try
-            Process.Start("http://www.support-forum.example/forums/index.php?showtopic=4859")
+            openBrowser("http://www.support-forum.example/forums/index.php?showtopic=4859")
         Catch ex As Exception
             MessageBox.Show("An error occured while trying to open the default web browser.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -406,7 +406,7 @@ End Sub
 
     Private Sub adPictureBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles adPictureBox.Click
         Try
-            Process.Start("http://www.garlenor.com/wsm/go_footer.php")
+            openBrowser("http://www.garlenor.com/wsm/go_footer.php")
         Catch ex As Exception
             MessageBox.Show("An error occured while trying to open the default web browser.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -128,6 +128,16 @@ Module core
 
 #Region " Functions "
 
+    'Open an address in the system's browser
+    Public Sub openBrowser(ByVal address As String)
+        ' Mono's shell execute does not hand an address to xdg-open, so xdg-open is called by name.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & address & """")
+        Else
+            Process.Start(address)
+        End If
+    End Sub
+
     Function URLEncode( _
        ByVal StringToEncode As String, _
        Optional ByVal UsePlusRatherThanHexForSpace As Boolean = False) _
