@@ -314,6 +314,8 @@ End Sub
                     ToolStripStatusLabel.Text = "This game has no community savegames"
                     totalLabel.Text = "Total: 0"
                 End Try
+                ' Closing the reader hands its connection back; Mono keeps it held until then.
+                XmlRead.Close()
 
                 lastupdateLabel.Text = "Last Updated: " & TimeOfDay
 

@@ -38,7 +38,7 @@ export BROWSER=echo MONO_IOMAP=all
 if [ "$1" = test ]; then
   cd "$root/tests/bin/Debug/net48"
   exec mono "$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/*/tools/net48/xunit.console.exe | tail -n 1)" \
-    WSMA.Tests.dll -noappdomain -parallel none
+    WSMA.Tests.exe -noappdomain -parallel none -verbose
 fi
 cd "$(dirname "$exe")"
 exec mono WSMA.exe

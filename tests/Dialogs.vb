@@ -37,9 +37,52 @@ Module Dialogs
             End Sub)
     End Function
 
+    Function LoginAs(user As String, pass As String) As Answer
+        Return Reply(Of LoginScreen)(
+            Sub(f)
+                f.UsernameTextBox.Text = user
+                f.PasswordTextBox.Text = pass
+                f.loginButton.PerformClick()
+                If f.Visible Then f.cancelButton.PerformClick()
+            End Sub)
+    End Function
+
+    Function Upload(title As String, description As String) As Answer
+        Return Reply(Of UploadSave)(
+            Sub(f)
+                f.titleTextBox.Text = title
+                f.descTextBox.Text = description
+                f.uploadButton.PerformClick()
+                If f.Visible Then f.closeButton.PerformClick()
+            End Sub)
+    End Function
+
     Sub Click(f As Form, button As String)
         f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
     End Sub
+
+    Public Const Card As String = "/media/wiisd/private/wii/title/"
+
+    'Starts the program once, as the user does: startup, definitions, and the card picked.
+    Sub Started()
+        Static done As Boolean
+        If done Then Return
+        done = True
+        Answering(Sub() MyProject.Forms.startup.Show(), PickCard())
+    End Sub
+
+    Sub SelectGame(name As String)
+        Dim list = MyProject.Forms.MainWin.gameListBox
+        list.SelectedIndex = -1
+        list.SelectedIndex = list.Items.IndexOf(list.Items.Cast(Of String)().First(Function(row) row.EndsWith(" - " & name)))
+    End Sub
+
+    'Logs in as bob through the upload button and uploads the selected game's save.
+    Function UploadSelected(title As String) As List(Of String)
+        configs.saveKey = "0"
+        Return Answering(Sub() MyProject.Forms.MainWin.uploadButton.PerformClick(), LoginAs("bob", "builder42"), Press("OK"),
+                         Upload(title, "Uploaded by the tests"), Press("OK"))
+    End Function
 
     'Runs the job while each modal dialog that it opens gets the next answer; returns what the
     'dialogs showed (a message box's text, else the caption). An unexpected dialog is noted and hidden.
