@@ -61,6 +61,40 @@ Module Dialogs
         f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
     End Sub
 
+    Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
+    Private uiThread As Threading.Thread
+
+    'Runs a test's body on the one thread that holds the program's forms (My.Forms keeps them per
+    'thread), as the program has one UI thread; the test runner may change threads between tests.
+    Sub OnUi(body As Action)
+        If uiThread Is Nothing Then
+            uiThread = New Threading.Thread(Sub()
+                                                For Each item In work.GetConsumingEnumerable()
+                                                    item()
+                                                Next
+                                            End Sub) With {.IsBackground = True}
+            uiThread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Dim finished As New Threading.ManualResetEventSlim()
+        work.Add(Sub()
+                     Try
+                         body()
+                     Catch ex As Exception
+                         failure = ex
+                     End Try
+                     finished.Set()
+                 End Sub)
+        finished.Wait()
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ReadOnly Property MainWindow As MainWin
+        Get
+            Return MyProject.Forms.MainWin
+        End Get
+    End Property
+
     Public Const Card As String = "/media/wiisd/private/wii/title/"
 
     'Starts the program once, as the user does: startup, definitions, and the card picked.
@@ -71,7 +105,16 @@ Module Dialogs
         Answering(Sub() MyProject.Forms.startup.Show(), PickCard())
     End Sub
 
+    'Lets the picture boxes finish loading, as the message loop does between a user's clicks.
+    Sub Settle()
+        Dim waited = Stopwatch.StartNew()
+        While waited.ElapsedMilliseconds < 300
+            Application.DoEvents()
+        End While
+    End Sub
+
     Sub SelectGame(name As String)
+        Settle()
         Dim list = MyProject.Forms.MainWin.gameListBox
         list.SelectedIndex = -1
         list.SelectedIndex = list.Items.IndexOf(list.Items.Cast(Of String)().First(Function(row) row.EndsWith(" - " & name)))
