@@ -4,6 +4,10 @@ Imports System.Reflection
 ' job runs on the UI thread.
 Module Dialogs
 
+    'Mono's finalizers of WinForms controls crash once the X connection has closed, so the test
+    'process leaves with the runner's exit code before they run.
+    Private Declare Sub _exit Lib "libc" (code As Integer)
+
     Structure Answer
         Public FormType As String
         Public Act As Action(Of Form)
@@ -133,7 +137,7 @@ Module Dialogs
         Static closing As Boolean
         If Not closing Then
             closing = True
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Dispose())
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() _exit(Environment.ExitCode)
         End If
         Dim said As New List(Of String)
         Dim pending As New Queue(Of Answer)(answers)
