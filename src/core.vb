@@ -2,7 +2,7 @@ Module core
 
     'Check for Wii folder
     Public Function WiiFolderExists() As Boolean
-        ' selectedDrive must end in a backslash, such as "E:\", because no separator is added
+        ' selectedDrive must end in a directory separator, such as "E:\", because none is added
         ' here.
         WiiFolderExists = IO.Directory.Exists(selectedDrive & "private\wii\title")
     End Function
