@@ -29,16 +29,14 @@ pkill -f WsmServer.exe || true
 (cd "$(dirname "$server")" && exec mono WsmServer.exe > /tmp/wsm-server.log 2>&1) &
 until (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null; do sleep 0.2; done
 
-if [ -z "$DISPLAY" ]; then
-  Xvfb :99 -screen 0 1280x900x24 > /dev/null 2>&1 &
-  export DISPLAY=:99
-  sleep 1
-fi
+# Xvfb when there is no display: xvfb-run picks a free display number.
+run() { if [ -z "$DISPLAY" ]; then xvfb-run -a -s "-screen 0 1280x900x24" "$@"; else "$@"; fi; }
 export BROWSER=echo MONO_IOMAP=all
 if [ "$1" = test ]; then
   cd "$root/tests/bin/Debug/net48"
-  exec mono "$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/*/tools/net48/xunit.console.exe | tail -n 1)" \
+  run mono "$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/*/tools/net48/xunit.console.exe | tail -n 1)" \
     WSMA.Tests.exe -noappdomain -parallel none -verbose
+  exit
 fi
 cd "$(dirname "$exe")"
-exec mono WSMA.exe
+run mono WSMA.exe
