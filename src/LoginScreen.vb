@@ -16,7 +16,17 @@ Public Class LoginScreen
             forgotPassButton.Enabled = False
             UsernameTextBox.ReadOnly = True
             PasswordTextBox.ReadOnly = True
-            Dim svLogin As String = webinterface.DownloadString(SavesLogin & "?user=" & URLEncode(UsernameTextBox.Text.Trim, False) & "&pass=" & URLEncode(PasswordTextBox.Text.Trim, False))
+            Dim svLogin As String
+            Try
+                ' The user name and password go in the body of a form post, out of the address that
+                ' servers and proxies log.
+                webinterface.Headers(Net.HttpRequestHeader.ContentType) = "application/x-www-form-urlencoded"
+                svLogin = webinterface.UploadString(SavesLogin, "user=" & URLEncode(UsernameTextBox.Text.Trim, False) & "&pass=" & URLEncode(PasswordTextBox.Text.Trim, False))
+            Catch ex As Net.WebException
+                ' The "0" prefix sends a failed request through the error branch below.
+                svLogin = "0" & ex.Message
+            End Try
+            If svLogin = "" Then svLogin = "0The server gave no answer."
             If svLogin.Chars(0).ToString = "0" Then
 
                 'Error

@@ -60,7 +60,8 @@ Private Sub backupButton_Click(ByVal sender As System.Object, ByVal e As System.
         ' file name.
         BackupSaveDialog.FileName = gamesBank(bank).gameKey & " - " & Year(Now) & "-" & Month(Now) & "-" & Now.Day
         If BackupSaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            System.IO.File.Copy(cursavegame, BackupSaveDialog.FileName)
+            ' The dialog has already asked before an existing file is replaced.
+            System.IO.File.Copy(cursavegame, BackupSaveDialog.FileName, True)
             MessageBox.Show("The savegame was backup successfully!", "Backup Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             MessageBox.Show("The savegame was not backup.", "Cancelled", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -313,6 +314,10 @@ End Sub
                 Catch ex As XmlException
                     ToolStripStatusLabel.Text = "This game has no community savegames"
                     totalLabel.Text = "Total: 0"
+                Catch ex As Net.WebException
+                    ' The list could not be fetched, as when offline or the site is down.
+                    ToolStripStatusLabel.Text = "Could not connect to the server. Check that you are connected to the internet."
+                    totalLabel.Text = "Total: 0"
                 End Try
                 ' Closing the reader hands its connection back; Mono keeps it held until then.
                 XmlRead.Close()
@@ -400,9 +405,13 @@ End Sub
 
     Private Sub MainWin_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         'Load ad
-        adPictureBox.ImageLocation = "http://www.garlenor.com/wsm/get_footer.php"
-        ' Load() is synchronous, so the form is not shown until the footer image has been fetched.
-        adPictureBox.Load()
+        ' Offline, the footer stays blank and the program starts all the same.
+        Try
+            adPictureBox.ImageLocation = "http://www.garlenor.com/wsm/get_footer.php"
+            ' Load() is synchronous, so the form is not shown until the footer image has been fetched.
+            adPictureBox.Load()
+        Catch ex As Net.WebException
+        End Try
 
     End Sub
 

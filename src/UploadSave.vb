@@ -18,7 +18,7 @@ Public Class UploadSave
 
 
     Private Sub uploadButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uploadButton.Click
-        Static pingReply As Net.NetworkInformation.PingReply
+        Static pingReply As Net.NetworkInformation.IPStatus
         Dim enc As Encoding = Encoding.[Default]
         If titleTextBox.Text.Length < 15 Then
             MessageBox.Show("The title is missing or too short.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -51,8 +51,8 @@ Public Class UploadSave
         ' before each blocking call.
         Refresh()
         ' The timeout is 10000 ms. Only a successful reply lets the upload start.
-        pingReply = hostPing.Send("garlenor.com", 10000)
-        If pingReply.Status = Net.NetworkInformation.IPStatus.Success Then
+        pingReply = pingStatus(hostPing, "garlenor.com")
+        If pingReply = Net.NetworkInformation.IPStatus.Success Then
 
 
             uploadProgressBar.Value = 40
@@ -73,6 +73,7 @@ Public Class UploadSave
                 Refresh()
                 ' The reply is decoded with the system's default code page.
                 retcode = enc.GetString(respBytes)
+                If retcode = "" Then retcode = "0The server gave no answer."
                 uploadProgressBar.Value = 100
             Catch ex As Net.WebException
                 ' The "0" prefix sends transfer failures through the same error branch as
@@ -100,7 +101,7 @@ Public Class UploadSave
 
             
         Else
-            statusLabel.Text = pingReply.Status.ToString()
+            statusLabel.Text = pingReply.ToString()
             MessageBox.Show("Could not connect to GarleNor server! Check that you are connected to the Internet and adjust your network settings.", "Connection Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
             enableButtons()
 

@@ -25,7 +25,8 @@ Module core
                     validrec = False
                     MainWin.gameListBox.Items.Clear()
                     If savedirs.Length > 0 Then
-                        If gamesBank.Length > 0 Then
+                        ' With no definitions read, such as on a first start offline, gamesBank is Nothing.
+                        If gamesBank IsNot Nothing AndAlso gamesBank.Length > 0 Then
                             For Each folder In savedirs
                                 ' For "E:\private\wii\title\ABCE" the last part is ABCE.
                                 id = folder.Split("\"c, "/"c)
@@ -96,9 +97,16 @@ Module core
     Public Sub checkLatestVersion()
         ' This waits up to 10 seconds and only tests whether the host is reachable before
         ' downloading.
-        Dim hostping As Net.NetworkInformation.PingReply = MainWin.hostPing.Send("savegames.example", 10000)
-        If hostping.Status = System.Net.NetworkInformation.IPStatus.Success Then
-            Dim chvar As String = webinterface.DownloadString(VersionURL)
+        Dim hostping As Net.NetworkInformation.IPStatus = pingStatus(MainWin.hostPing, "savegames.example")
+        If hostping = System.Net.NetworkInformation.IPStatus.Success Then
+            Dim chvar As String
+            Try
+                chvar = webinterface.DownloadString(VersionURL)
+            Catch ex As Net.WebException
+                ' The host answers but its site does not, which counts as no connection.
+                MessageBox.Show("Could not connect to the server. Check that you are connected to the internet.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End Try
             ' This is an exact text match against the four-part version, so any other text is
             ' reported as outdated.
             If chvar = My.Application.Info.Version.ToString Then
@@ -137,6 +145,17 @@ Module core
             Process.Start(address)
         End If
     End Sub
+
+    'Ping a host for up to 10 seconds
+    Public Function pingStatus(ByVal pinger As Net.NetworkInformation.Ping, ByVal host As String) As Net.NetworkInformation.IPStatus
+        Try
+            Return pinger.Send(host, 10000).Status
+        Catch ex As Exception When TypeOf ex Is Net.NetworkInformation.PingException Or TypeOf ex Is Net.Sockets.SocketException
+            ' A host name that cannot be looked up, as when the machine is offline, throws instead
+            ' of giving a reply: PingException on .NET, SocketException on Mono.
+            Return Net.NetworkInformation.IPStatus.Unknown
+        End Try
+    End Function
 
     Function URLEncode( _
        ByVal StringToEncode As String, _

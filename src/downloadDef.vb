@@ -15,14 +15,15 @@ Public Class downloadDef
                 statusLabel.Text = "Looking for GarleNor Host..."
 
             Case 2 ' --=== Ping host
-                Dim pinging = hostPing.Send("savehost.example", 10000)
-                If pinging.Status = IPStatus.Success Then
+                Dim pinging = pingStatus(hostPing, "savehost.example")
+                If pinging = IPStatus.Success Then
                     statusLabel.Text = "Host found"
                     connectStat = True
                 Else
-                    statusLabel.Text = pinging.Status.ToString
+                    statusLabel.Text = pinging.ToString
                     System.Windows.Forms.MessageBox.Show("Could not connect to GarleNor server! Check that you are connected to the Internet and adjust your network settings." & vbCrLf & vbCrLf & "Latest Game Definitions will not be downloaded.", "Connection Failed", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                     actionTimer.Enabled = False
+                    canClose = True
                     DialogResult = DialogResult.OK
                 End If
             Case 3 ' --=== Downloading
@@ -33,7 +34,17 @@ Public Class downloadDef
                     statusLabel.Refresh()
                     dlnProgressBar.Refresh()
                     actionTimer.Enabled = False
-                    webinterface.DownloadFile(DefURL, DefFile)
+                    Try
+                        ' The file is written only once the whole download has arrived, so a failed
+                        ' download keeps the definitions already there.
+                        IO.File.WriteAllBytes(DefFile, webinterface.DownloadData(DefURL))
+                    Catch ex As Net.WebException
+                        ' Without a download, step 4 is skipped and step 5 closes the dialog.
+                        statusLabel.Text = ex.Message
+                        connectStat = False
+                        canClose = True
+                        System.Windows.Forms.MessageBox.Show("Could not download the Latest Game Definitions: " & ex.Message, "Download Failed", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                    End Try
                     actionTimer.Enabled = True
                 End If
             Case 4 ' --=== Completed

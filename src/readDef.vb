@@ -34,6 +34,8 @@ Public Class readDef
             Case 1
 
                 'Read Data
+                ' With no file, as on a first start offline, no definitions are read.
+                Try
                 Do While reader.Read
                     Select Case reader.NodeType
 
@@ -80,6 +82,8 @@ Public Class readDef
                             End If
                     End Select
                 Loop
+                Catch ex As IO.IOException
+                End Try
                 xmlIsDone = True
             Case 2
                 statusLabel.Text = "Completed"
@@ -89,6 +93,8 @@ Public Class readDef
                 ' FormClosing lets it through.
                 Me.DialogResult() = Windows.Forms.DialogResult.OK
         End Select
+        ' Each tick opens its own reader, so each closes it and the file is not held.
+        reader.Close()
 
     End Sub
 

@@ -10,7 +10,7 @@ Public Class viewSave
     Dim canClose As Boolean = True
 
     'Result of the last host ping
-    Dim hostPingResult As PingReply
+    Dim hostPingResult As IPStatus
 
 #End Region
 
@@ -100,18 +100,19 @@ Public Class viewSave
 
             'Ping the host
             'Connect to the server
-            hostPingResult = hostPing.Send("garlenor.example", 10000)
+            hostPingResult = pingStatus(hostPing, "garlenor.example")
 
             'Check if its OK
-            If hostPingResult.Status = IPStatus.Success Then
+            If hostPingResult = IPStatus.Success Then
 
                 'We are connected to the internet...Download the file
                 downloadButton.Text = "Downloading..."
                 Me.Refresh()
                 Try
                     ' The URL is SavesDownload followed by the save's ID, and the file overwrites
-                    ' cursavefile.
-                    configs.webinterface.DownloadFile(configs.SavesDownload & configs.cursavegameID, configs.cursavefile)
+                    ' cursavefile only once the whole download has arrived, so a failed transfer
+                    ' keeps the save on the card.
+                    File.WriteAllBytes(configs.cursavefile, configs.webinterface.DownloadData(configs.SavesDownload & configs.cursavegameID))
                 Catch ex As Exception
                     ' Reusing donotdownload marks the failure so the success block below is
                     ' skipped; the form stays open for another try.

@@ -45,7 +45,8 @@ Module Server
             Case "/wsm/games.def", "/wsm/latestversion.txt"
                 Send(context, File.ReadAllBytes(Path.Combine(dataFolder, Path.GetFileName(urlPath))))
             Case "/remote/sys_wsm.php"
-                Send(context, latin1.GetBytes(Login(query("user"), query("pass"))))
+                Dim form = Web.HttpUtility.ParseQueryString(New StreamReader(context.Request.InputStream).ReadToEnd())
+                Send(context, latin1.GetBytes(Login(form("user"), form("pass"))))
             Case "/wsm/upload_savegame.php"
                 Send(context, latin1.GetBytes(Upload(context.Request, query)))
             Case "/wsm/get_savegames.php"
