@@ -131,6 +131,22 @@ Module Dialogs
                          Upload(title, "Uploaded by the tests"), Press("OK"))
     End Function
 
+    'Runs the job with the given host names unknown to this machine, as when it is offline.
+    Sub Offline(job As Action, ParamArray hosts() As String)
+        Dim known = File.ReadAllLines("/etc/hosts")
+        'Names already looked up and open connections are dropped, so each name is looked up again.
+        Net.ServicePointManager.DnsRefreshTimeout = 0
+        For Each host In hosts
+            Net.ServicePointManager.FindServicePoint(New Uri("http://" & host)).CloseConnectionGroup("")
+        Next
+        Try
+            File.WriteAllLines("/etc/hosts", known.Where(Function(line) Not hosts.Any(Function(host) line.EndsWith(" " & host))))
+            job()
+        Finally
+            File.WriteAllLines("/etc/hosts", known)
+        End Try
+    End Sub
+
     'Runs the job while each modal dialog that it opens gets the next answer; returns what the
     'dialogs showed (a message box's text, else the caption). An unexpected dialog is noted and hidden.
     Function Answering(job As Action, ParamArray answers() As Answer) As List(Of String)

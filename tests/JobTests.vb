@@ -14,6 +14,9 @@ Public Class JobTests
             Assert.True(File.Exists(configs.DefFile))
             Assert.Equal({"Star Courier", "Marble Climb", "Harbor Racers", "Lantern Quest"}, configs.gamesBank.Skip(1).Take(4).Select(Function(g) g.gameName))
             Assert.Equal("RHR", configs.gamesBank(3).gameCode)
+
+            'Offline, the footer stays blank and the main window loads all the same.
+            Offline(Sub() GetType(MainWin).GetMethod("MainWin_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MainWindow, {MainWindow, EventArgs.Empty}), "www.garlenor.com")
         End Sub)
     End Sub
 
@@ -60,6 +63,11 @@ Public Class JobTests
             Dim said = Answering(Sub() MainWindow.backupButton.PerformClick(), PickFile(target), Press("OK"))
 
             Assert.Equal({"Backup Savegame", "The savegame was backup successfully!"}, said)
+            Assert.Equal(File.ReadAllBytes(Card & "RMCP/data.bin"), File.ReadAllBytes(target))
+
+            File.WriteAllBytes(target, {0})
+            said = Answering(Sub() MainWindow.backupButton.PerformClick(), PickFile(target), Press("OK"), Press("OK"))
+            Assert.Equal({"Backup Savegame", """" & target & """ already exists. Do you want to overwrite it?", "The savegame was backup successfully!"}, said)
             Assert.Equal(File.ReadAllBytes(Card & "RMCP/data.bin"), File.ReadAllBytes(target))
         End Sub)
     End Sub
@@ -157,9 +165,20 @@ Public Class JobTests
         OnUi(Sub()
             Started()
             File.Delete(configs.DefFile)
+            Dim said As List(Of String) = Nothing
+            Offline(Sub() said = Answering(Sub() MainWindow.DownloadLatestDefinitionsToolStripMenuItem.PerformClick(), Press("OK"), PickCard()), "savehost.example")
+            Assert.StartsWith("Could not connect to GarleNor server!", said(0))
             MainWindow.gameListBox.Items.Clear()
             Answering(Sub() MainWindow.DownloadLatestDefinitionsToolStripMenuItem.PerformClick(), PickCard())
             Assert.True(File.Exists(configs.DefFile))
+            Assert.Equal(5, MainWindow.gameListBox.Items.Count)
+
+            'A failed download keeps the definitions already there.
+            Dim address = configs.DefURL
+            configs.DefURL &= ".missing"
+            said = Answering(Sub() MainWindow.DownloadLatestDefinitionsToolStripMenuItem.PerformClick(), Press("OK"), PickCard())
+            configs.DefURL = address
+            Assert.Equal("Could not download the Latest Game Definitions: The remote server returned an error: (404) Not Found.", said(0))
             Assert.Equal(5, MainWindow.gameListBox.Items.Count)
         End Sub)
     End Sub
@@ -171,6 +190,14 @@ Public Class JobTests
             Started()
             Dim said = Answering(Sub() MainWindow.CheckForLatestVersionToolStripMenuItem.PerformClick(), Press("OK"))
             Assert.Equal({"Your software is outdated. Please download version 1.0.0.0 from www.savegames.example"}, said)
+
+            'Offline, and with the host up but its site down.
+            Offline(Sub() said = Answering(Sub() MainWindow.CheckForLatestVersionToolStripMenuItem.PerformClick(), Press("OK")), "savegames.example")
+            Dim address = configs.VersionURL
+            configs.VersionURL &= ".missing"
+            said.AddRange(Answering(Sub() MainWindow.CheckForLatestVersionToolStripMenuItem.PerformClick(), Press("OK")))
+            configs.VersionURL = address
+            Assert.Equal(Enumerable.Repeat("Could not connect to the server. Check that you are connected to the internet.", 2), said)
         End Sub)
     End Sub
 

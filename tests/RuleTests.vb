@@ -20,6 +20,14 @@ Public Class RuleTests
         End Try
     End Function
 
+    'The address of a save with no data, which the site answers with an empty body.
+    Private Function EmptyAnswer() As String
+        File.WriteAllBytes(Card & "RSCE/data.bin", {})
+        SelectGame("Star Courier")
+        UploadSelected("Star Courier empty save")
+        Return configs.SavesDownload & MainWindow.SaveDataGridView.Rows(MainWindow.SaveDataGridView.Rows.Count - 1).Cells(0).Value
+    End Function
+
     <Fact>
     Public Sub ReadDefBuildsARecordPerGameFromSlotOne()
         OnUi(Sub()
@@ -71,7 +79,7 @@ Public Class RuleTests
                 Directory.Delete("/private", True)
             End Try
             Dim bank = configs.gamesBank
-            configs.gamesBank = {}
+            configs.gamesBank = Nothing
             said.AddRange(Answering(AddressOf core.WiiGameRefresh, PickCard(), Press("OK")))
             configs.gamesBank = bank
             Assert.Equal({"The Wii Savegame folder could not be found on this drive! Be sure to select the correct drive.", "Selected Drive is missing or is invalid!",
@@ -100,6 +108,8 @@ Public Class RuleTests
     Public Sub LoginChecksTheFieldsThenTheServersAnswer()
         OnUi(Sub()
             Started()
+            Dim login = configs.SavesLogin
+            Dim addresses = {login & ".missing", EmptyAnswer()}
             configs.saveKey = "0"
             Dim attempts = {({"ab", "wonderland"}), ({"abcdefghijklmnop", "wonderland"}), ({"alice", "ab"}), ({"alice", New String("x"c, 33)}), ({"alice", "wrongpass"})}
             Dim said = Answering(Sub() MyProject.Forms.LoginScreen.ShowDialog(),
@@ -109,11 +119,17 @@ Public Class RuleTests
                                                                f.PasswordTextBox.Text = attempt(1)
                                                                f.loginButton.PerformClick()
                                                            Next
+                                                           For Each address In addresses
+                                                               configs.SavesLogin = address
+                                                               f.loginButton.PerformClick()
+                                                           Next
+                                                           configs.SavesLogin = login
                                                            f.cancelButton.PerformClick()
                                                        End Sub),
-                                 Press("OK"), Press("OK"), Press("OK"), Press("OK"), Press("OK"))
+                                 Press("OK"), Press("OK"), Press("OK"), Press("OK"), Press("OK"), Press("OK"), Press("OK"))
             Assert.Equal({"Username is missing or is invalid.", "Username is missing or is invalid.", "Password is missing or is invalid.",
-                          "Password is missing or is invalid.", "Could not login: Wrong username or password."}, said.Skip(1))
+                          "Password is missing or is invalid.", "Could not login: Wrong username or password.",
+                          "Could not login: The remote server returned an error: (404) Not Found.", "Could not login: The server gave no answer."}, said.Skip(1))
             Assert.Equal("0", configs.saveKey)
         End Sub)
     End Sub
@@ -137,6 +153,8 @@ Public Class RuleTests
     Public Sub UploadChecksTheFieldsTheFileAndTheServersAnswer()
         OnUi(Sub()
             Started()
+            Dim uploadAddress = configs.SavesUpload
+            Dim empty = EmptyAnswer() & "&uid="
             SelectGame("Marble Climb")
             Dim big = Path.GetTempFileName()
             File.WriteAllBytes(big, New Byte(2048000) {})
@@ -151,6 +169,12 @@ Public Class RuleTests
                           "The savegame size is too big and is unlikely to be a valid savegame.", "You are not logged in or your session has expired."},
                          {check(onCard, "Fourteen chars", "Ten chars!"), check(onCard, "Fifteen chars!!", "Nine char"), check("/missing.bin", "Fifteen chars!!", "Ten chars!"),
                           check(big, "Fifteen chars!!", "Ten chars!"), check(onCard, "Fifteen chars!!", "Ten chars!")})
+            Dim unreachable As String = Nothing
+            Offline(Sub() unreachable = check(onCard, "Fifteen chars!!", "Ten chars!"), "garlenor.com")
+            configs.SavesUpload = empty
+            Dim unanswered = check(onCard, "Fifteen chars!!", "Ten chars!")
+            configs.SavesUpload = uploadAddress
+            Assert.Equal({"Could not connect to GarleNor server! Check that you are connected to the Internet and adjust your network settings.", "The server gave no answer."}, {unreachable, unanswered})
             configs.saveKey = "0"
         End Sub)
     End Sub
@@ -169,6 +193,13 @@ Public Class RuleTests
             Assert.Equal({"This game has 1 community savegames", "Total: 1", "0"}, {MainWindow.ToolStripStatusLabel.Text, MainWindow.totalLabel.Text, MainWindow.SaveDataGridView.Rows.Count.ToString()})
             SelectGame("Harbor Racers")
             Assert.Equal({"This game has 0 community savegames", "Total: 0", "0"}, {MainWindow.ToolStripStatusLabel.Text, MainWindow.totalLabel.Text, MainWindow.SaveDataGridView.Rows.Count.ToString()})
+
+            'The list can't be fetched, as when the site is down.
+            Dim address = configs.SavesURL
+            configs.SavesURL = address.Replace("get_savegames", "missing")
+            SelectGame("Star Courier")
+            configs.SavesURL = address
+            Assert.Equal({"Could not connect to the server. Check that you are connected to the internet.", "Total: 0", "0"}, {MainWindow.ToolStripStatusLabel.Text, MainWindow.totalLabel.Text, MainWindow.SaveDataGridView.Rows.Count.ToString()})
         End Sub)
     End Sub
 
@@ -184,11 +215,13 @@ Public Class RuleTests
             Dim said = Answering(Sub() GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MainWindow.SaveDataGridView, {New DataGridViewCellEventArgs(1, 0)}),
                                  Reply(Of viewSave)(Sub(f)
                                                         f.downloadButton.PerformClick()
+                                                        Offline(AddressOf f.downloadButton.PerformClick, "garlenor.example")
                                                         If f.Visible Then f.closeButton.PerformClick()
                                                     End Sub),
-                                 Press("Yes"), Press("OK"))
-            File.WriteAllBytes(Card & "RSCE/data.bin", {1})
-            Assert.StartsWith("Transfer Error: ", said.Last())
+                                 Press("Yes"), Press("OK"), Press("Yes"), Press("OK"))
+            Assert.StartsWith("Transfer Error: ", said(2))
+            Assert.Equal({1}, File.ReadAllBytes(Card & "RSCE/data.bin").Select(Function(b) CInt(b)))
+            Assert.StartsWith("Could not connect to GarleNor server!", said.Last())
         End Sub)
     End Sub
 
