@@ -10,8 +10,12 @@ Public Class UploadSave
     Private Sub UploadSave_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         loginasLabel.Text = "Logged in as " & configs.loginName
         gametitleLabel.Text = MainWin.gameNameLabel.Text
-        boxartPictureBox.ImageLocation = MainWin.boxartPictureBox.ImageLocation
-        boxartPictureBox.Load()
+        ' Offline, or with no box art on the site, the picture stays blank and the form opens.
+        Try
+            boxartPictureBox.ImageLocation = MainWin.boxartPictureBox.ImageLocation
+            boxartPictureBox.Load()
+        Catch ex As Net.WebException
+        End Try
         titleTextBox.Text = ""
         descTextBox.Text = ""
     End Sub

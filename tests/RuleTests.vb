@@ -170,7 +170,7 @@ Public Class RuleTests
                          {check(onCard, "Fourteen chars", "Ten chars!"), check(onCard, "Fifteen chars!!", "Nine char"), check("/missing.bin", "Fifteen chars!!", "Ten chars!"),
                           check(big, "Fifteen chars!!", "Ten chars!"), check(onCard, "Fifteen chars!!", "Ten chars!")})
             Dim unreachable As String = Nothing
-            Offline(Sub() unreachable = check(onCard, "Fifteen chars!!", "Ten chars!"), "garlenor.com")
+            Offline(Sub() unreachable = check(onCard, "Fifteen chars!!", "Ten chars!"), "garlenor.com", "www.garlenor.com")
             configs.SavesUpload = empty
             Dim unanswered = check(onCard, "Fifteen chars!!", "Ten chars!")
             configs.SavesUpload = uploadAddress
