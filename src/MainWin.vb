@@ -325,8 +325,7 @@ End Sub
                 lastupdateLabel.Text = "Last Updated: " & TimeOfDay
 
                 'Load boxart
-                Dim gamekey As String = configs.gamesBank(bank).gameKey
-                boxartPictureBox.ImageLocation = "http://www.garlenor.com/images/boxarts/" & gamekey & "_small.jpg"
+                boxartPictureBox.ImageLocation = "http://www.garlenor.com/images/boxarts/" & configs.gamesBank(bank).gameKey & "_small.jpg"
                 If System.IO.File.Exists(boxartPictureBox.ImageLocation) Then
                     boxartPictureBox.Load()
                 End If

@@ -1,6 +1,6 @@
 Imports System.Text
 Public Class UploadSave
-    Dim canClose = True
+    Dim canClose As Boolean = True
 
     Private Sub UploadSave_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is blocked while an upload runs, between disableButtons and enableButtons.
@@ -38,8 +38,7 @@ Public Class UploadSave
         End If
 
         Dim file As New System.IO.FileInfo(configs.cursavefile)
-        Dim fileLen = file.Length
-        Dim fileKb = fileLen / 1000
+        Dim fileKb = file.Length / 1000
         ' Sizes count decimal kilobytes, so anything over 2,048,000 bytes is rejected (2,048,001
         ' bytes gives 2048.001).
         If fileKb > 2048 Then
@@ -65,13 +64,11 @@ Public Class UploadSave
 
             Dim retcode As String = ""
             Dim respBytes() As Byte
-            Dim myPathname As String
-            myPathname = configs.cursavefile
 
             Try
                 ' Title and description are URL-encoded so characters such as & or = cannot break
                 ' the query string.
-                respBytes = configs.webupload.UploadFile(configs.SavesUpload & configs.saveKey & "&gid=" & configs.curgameid.ToString() & "&srg=" & configs.curgamereg.ToString() & "&st=" & Web.HttpUtility.UrlEncode(titleTextBox.Text.Trim()) & "&sd=" & Web.HttpUtility.UrlEncode(descTextBox.Text.Trim()), myPathname)
+                respBytes = configs.webupload.UploadFile(configs.SavesUpload & configs.saveKey & "&gid=" & configs.curgameid.ToString() & "&srg=" & configs.curgamereg.ToString() & "&st=" & Web.HttpUtility.UrlEncode(titleTextBox.Text.Trim()) & "&sd=" & Web.HttpUtility.UrlEncode(descTextBox.Text.Trim()), configs.cursavefile)
                 uploadProgressBar.Value = 90
                 statusLabel.Text = "Verifying..."
                 Refresh()

@@ -4,7 +4,7 @@ Public Class downloadDef
 
     Private connectStat As Boolean
     Private intAction As Byte = 0
-    Private canClose = False
+    Private canClose As Boolean = False
 
 
     Private Sub actionTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionTimer.Tick
@@ -60,7 +60,7 @@ Public Class downloadDef
     End Sub
 
     Private Sub downloadDef_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If CBool(canClose) = True Then
+        If canClose = True Then
             actionTimer.Enabled = False
             connectStat = False
         Else

@@ -29,7 +29,7 @@ Public Class readDef
         reader = New Xml.XmlTextReader(configs.DefFile)
         ' Keeps the reader from resolving external references named in the file.
         reader.XmlResolver = Nothing
-        intAction += CByte(1)
+        intAction += 1
         Select Case intAction
             Case 1
 
@@ -91,7 +91,7 @@ Public Class readDef
                 actionTimer.Enabled = False
                 ' Setting DialogResult closes the dialog; xmlIsDone is already True, so
                 ' FormClosing lets it through.
-                Me.DialogResult() = Windows.Forms.DialogResult.OK
+                Me.DialogResult = Windows.Forms.DialogResult.OK
         End Select
         ' Each tick opens its own reader, so each closes it and the file is not held.
         reader.Close()
