@@ -50,9 +50,9 @@ Private Sub backupButton_Click(ByVal sender As System.Object, ByVal e As System.
     End If
     ' selectedDrive must already end with a path separator, since none is inserted before
     ' "private".
-    Dim cursavegame As String = configs.selectedDrive & "private\wii\title\" & configs.gamesBank(bank).gameCode & configs.gamesBank(bank).userRegion.ToString & "\data.bin"
+    Dim savefile As String = configs.selectedDrive & "private\wii\title\" & configs.gamesBank(bank).gameCode & configs.gamesBank(bank).userRegion.ToString & "\data.bin"
     'Try to load the savegame locally
-    If System.IO.File.Exists(cursavegame) = True Then
+    If System.IO.File.Exists(savefile) = True Then
         'Backup the Savegame if it's found
         BackupSaveDialog.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
         BackupSaveDialog.Filter = "Wii Savegame File (*.bin)|*.bin"
@@ -61,7 +61,7 @@ Private Sub backupButton_Click(ByVal sender As System.Object, ByVal e As System.
         BackupSaveDialog.FileName = gamesBank(bank).gameKey & " - " & Year(Now) & "-" & Month(Now) & "-" & Now.Day
         If BackupSaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The dialog has already asked before an existing file is replaced.
-            System.IO.File.Copy(cursavegame, BackupSaveDialog.FileName, True)
+            System.IO.File.Copy(savefile, BackupSaveDialog.FileName, True)
             MessageBox.Show("The savegame was backup successfully!", "Backup Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             MessageBox.Show("The savegame was not backup.", "Cancelled", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -106,7 +106,7 @@ Private Sub GarleNorWebsiteToolStripMenuItem_Click(ByVal sender As System.Object
 End Sub
 
 Private Sub restoreButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles restoreButton.Click
-    Dim cursavegame As String, asksave As Boolean = False, savealreadyexists As Boolean = False
+    Dim savefile As String, asksave As Boolean = False, savealreadyexists As Boolean = False
     Dim bank As Integer = gamesBankRel(gameListBox.SelectedIndex + 1)
 
     If bank = -1 Then
@@ -115,10 +115,10 @@ Private Sub restoreButton_Click(ByVal sender As System.Object, ByVal e As System
     End If
 
     'Get some info from Games DB
-    cursavegame = configs.selectedDrive & "private\wii\title\" & gamesBank(bank).gameCode & gamesBank(bank).userRegion.ToString & "\data.bin"
+    savefile = configs.selectedDrive & "private\wii\title\" & gamesBank(bank).gameCode & gamesBank(bank).userRegion.ToString & "\data.bin"
 
     'Verify if a savegame already exist
-    If System.IO.File.Exists(cursavegame) = True Then
+    If System.IO.File.Exists(savefile) = True Then
         If MessageBox.Show("A savegame already exist on your SD Card for this game. Do you want to overwrite it?" & vbNewLine & vbNewLine & _
                            "WARNING: THIS ACTION CANNOT BE UNDO!", "Savegame Exists", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.No Then
             ' Declining the overwrite sets asksave, which skips the restore without any message.
@@ -138,9 +138,9 @@ Private Sub restoreButton_Click(ByVal sender As System.Object, ByVal e As System
             If savealreadyexists = True Then
                 ' The old file is removed only after a source is chosen, because File.Copy without
                 ' overwrite throws when the target exists. Cancelling leaves the save untouched.
-                System.IO.File.Delete(cursavegame)
+                System.IO.File.Delete(savefile)
             End If
-            System.IO.File.Copy(RestoreSaveDialog.FileName, cursavegame)
+            System.IO.File.Copy(RestoreSaveDialog.FileName, savefile)
             MessageBox.Show("The savegame was restored successfully!", "Restore Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             MessageBox.Show("The savegame was not restored.", "Cancelled", MessageBoxButtons.OK, MessageBoxIcon.Information)
